@@ -382,6 +382,27 @@ namespace EZSCANLib {
             }
         }
         
+        // The events of _DEzScanEvents_Event, each handed to the add_* and remove_* methods above.
+        event _DEzScanEvents_EndScanEventHandler _DEzScanEvents_Event.EndScan {
+            add { this.add_EndScan(value); }
+            remove { this.remove_EndScan(value); }
+        }
+        
+        event _DEzScanEvents_ClosedDSEventHandler _DEzScanEvents_Event.ClosedDS {
+            add { this.add_ClosedDS(value); }
+            remove { this.remove_ClosedDS(value); }
+        }
+        
+        event _DEzScanEvents_BandBmpEventHandler _DEzScanEvents_Event.BandBmp {
+            add { this.add_BandBmp(value); }
+            remove { this.remove_BandBmp(value); }
+        }
+        
+        event _DEzScanEvents_BandDataEventHandler _DEzScanEvents_Event.BandData {
+            add { this.add_BandData(value); }
+            remove { this.remove_BandData(value); }
+        }
+        
         /// <summary>
         /// The cast throws InvalidCastException at construction if the object passed in does not
         /// implement IConnectionPointContainer, rather than on the first subscription.
@@ -394,7 +415,6 @@ namespace EZSCANLib {
         /// After this call the finalizer will not run for this instance.
         /// </summary>
         public void Dispose() {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -485,6 +505,117 @@ namespace EZSCANLib {
     [ComImport(), Guid("98A09041-9EAD-11D1-8F31-00609773D6B9"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DEzScan {
         
+        [DispId(3)]
+        stdole.StdPicture Picture { get; set; }
+
+        [DispId(4)]
+        int PixelWidth { get; set; }
+
+        [DispId(5)]
+        int PixelHeight { get; set; }
+
+        [DispId(6)]
+        int PixelType { get; set; }
+
+        [DispId(7)]
+        bool ADF { get; set; }
+
+        [DispId(8)]
+        bool Indicator { get; set; }
+
+        [DispId(9)]
+        bool ShowUI { get; set; }
+
+        [DispId(10)]
+        short ADFWaitSec { get; set; }
+
+        [DispId(11)]
+        short ADFPage { get; set; }
+
+        [DispId(12)]
+        bool Log { get; set; }
+
+        [DispId(13)]
+        int Bitmap { get; set; }
+
+        [DispId(14)]
+        bool SaveFile { get; set; }
+
+        [DispId(15)]
+        string SaveFileName { get; set; }
+
+        [DispId(16)]
+        string AppName { get; set; }
+
+        [DispId(17)]
+        int XDPI { get; set; }
+
+        [DispId(18)]
+        int YDPI { get; set; }
+
+        [DispId(19)]
+        double XOffset { get; set; }
+
+        [DispId(20)]
+        double YOffset { get; set; }
+
+        [DispId(21)]
+        double InchWidth { get; set; }
+
+        [DispId(22)]
+        double InchHeight { get; set; }
+
+        [DispId(23)]
+        int LastError { get; set; }
+
+        [DispId(24)]
+        bool DisableErrMsg { get; set; }
+
+        [DispId(25)]
+        int Depth { get; set; }
+
+        [DispId(1)]
+        bool EnableHistgram { get; set; }
+
+        [DispId(26)]
+        int Contrast { get; set; }
+
+        [DispId(27)]
+        int Brightness { get; set; }
+
+        [DispId(28)]
+        int Threshold { get; set; }
+
+        [DispId(29)]
+        int MsgPomp { get; set; }
+
+        [DispId(30)]
+        bool GoSample { get; set; }
+
+        [DispId(31)]
+        int BandMode { get; set; }
+
+        [DispId(32)]
+        short Pending { get; set; }
+
+        [DispId(33)]
+        int DisableDSError { get; set; }
+
+        [DispId(34)]
+        string DSErrorMsg { get; set; }
+
+        [DispId(35)]
+        string LogDir { get; set; }
+
+        [DispId(2)]
+        int JpegQuality { get; set; }
+
+        [DispId(36)]
+        int ScanStatus { get; set; }
+
+        [DispId(37)]
+        string ImageFileDir { get; set; }
+
         //method: StartScan
         //params: [[Int ]]
         /// <summary>
@@ -790,12 +921,152 @@ namespace EZSCANLib {
     }
 
     /// <summary>
+    ///    EzScan
+    /// </summary>
+    [ComImport(), Guid("98A09041-9EAD-11D1-8F31-00609773D6B9"), CoClass(typeof(EzScanClass))]
+    public interface EzScan : _DEzScan, _DEzScanEvents_Event {
+    }
+
+    /// <summary>
+    ///    _DEzScanEvents_Event
+    /// </summary>
+    [ComEventInterface(typeof(_DEzScanEvents), typeof(_DEzScanEvents_EventProvider)), ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface _DEzScanEvents_Event {
+        event _DEzScanEvents_EndScanEventHandler EndScan;
+
+        event _DEzScanEvents_ClosedDSEventHandler ClosedDS;
+
+        event _DEzScanEvents_BandBmpEventHandler BandBmp;
+
+        event _DEzScanEvents_BandDataEventHandler BandData;
+    }
+
+    /// <summary>
     ///    EzScanClass
     /// </summary>
     [Guid("98A09043-9EAD-11D1-8F31-00609773D6B9"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("EZSCANLib._DEzScanEvents\0\0"), TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FLicensed | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [ComImport()]
     public class EzScanClass : _DEzScan, EzScan, _DEzScanEvents_Event {
         
+        [DispId(3)]
+        public virtual extern stdole.StdPicture Picture { get; set; }
+
+        [DispId(4)]
+        public virtual extern int PixelWidth { get; set; }
+
+        [DispId(5)]
+        public virtual extern int PixelHeight { get; set; }
+
+        [DispId(6)]
+        public virtual extern int PixelType { get; set; }
+
+        [DispId(7)]
+        public virtual extern bool ADF { get; set; }
+
+        [DispId(8)]
+        public virtual extern bool Indicator { get; set; }
+
+        [DispId(9)]
+        public virtual extern bool ShowUI { get; set; }
+
+        [DispId(10)]
+        public virtual extern short ADFWaitSec { get; set; }
+
+        [DispId(11)]
+        public virtual extern short ADFPage { get; set; }
+
+        [DispId(12)]
+        public virtual extern bool Log { get; set; }
+
+        [DispId(13)]
+        public virtual extern int Bitmap { get; set; }
+
+        [DispId(14)]
+        public virtual extern bool SaveFile { get; set; }
+
+        [DispId(15)]
+        public virtual extern string SaveFileName { get; set; }
+
+        [DispId(16)]
+        public virtual extern string AppName { get; set; }
+
+        [DispId(17)]
+        public virtual extern int XDPI { get; set; }
+
+        [DispId(18)]
+        public virtual extern int YDPI { get; set; }
+
+        [DispId(19)]
+        public virtual extern double XOffset { get; set; }
+
+        [DispId(20)]
+        public virtual extern double YOffset { get; set; }
+
+        [DispId(21)]
+        public virtual extern double InchWidth { get; set; }
+
+        [DispId(22)]
+        public virtual extern double InchHeight { get; set; }
+
+        [DispId(23)]
+        public virtual extern int LastError { get; set; }
+
+        [DispId(24)]
+        public virtual extern bool DisableErrMsg { get; set; }
+
+        [DispId(25)]
+        public virtual extern int Depth { get; set; }
+
+        [DispId(1)]
+        public virtual extern bool EnableHistgram { get; set; }
+
+        [DispId(26)]
+        public virtual extern int Contrast { get; set; }
+
+        [DispId(27)]
+        public virtual extern int Brightness { get; set; }
+
+        [DispId(28)]
+        public virtual extern int Threshold { get; set; }
+
+        [DispId(29)]
+        public virtual extern int MsgPomp { get; set; }
+
+        [DispId(30)]
+        public virtual extern bool GoSample { get; set; }
+
+        [DispId(31)]
+        public virtual extern int BandMode { get; set; }
+
+        [DispId(32)]
+        public virtual extern short Pending { get; set; }
+
+        [DispId(33)]
+        public virtual extern int DisableDSError { get; set; }
+
+        [DispId(34)]
+        public virtual extern string DSErrorMsg { get; set; }
+
+        [DispId(35)]
+        public virtual extern string LogDir { get; set; }
+
+        [DispId(2)]
+        public virtual extern int JpegQuality { get; set; }
+
+        [DispId(36)]
+        public virtual extern int ScanStatus { get; set; }
+
+        [DispId(37)]
+        public virtual extern string ImageFileDir { get; set; }
+
+        public virtual extern event _DEzScanEvents_EndScanEventHandler EndScan;
+
+        public virtual extern event _DEzScanEvents_ClosedDSEventHandler ClosedDS;
+
+        public virtual extern event _DEzScanEvents_BandBmpEventHandler BandBmp;
+
+        public virtual extern event _DEzScanEvents_BandDataEventHandler BandData;
+
         //method: StartScan
         //params: [[Int ]]
         /// <summary>
