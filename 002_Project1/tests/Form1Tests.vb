@@ -15,6 +15,12 @@ Public Class Form1Tests
 			' The page is read back at the resolution the image library gives it.
 			Dim dpi As Single = form.Picture1.Image.HorizontalResolution
 			Assert.Equal(New System.Drawing.Size(CInt(2 * dpi), CInt(3 * dpi)), form.Picture1.Image.Size)
+			' An area beyond the page ends the scan with an error and leaves the previous picture.
+			Dim previous As System.Drawing.Image = form.Picture1.Image
+			form.txW.Text = "50"
+			form.Command1.PerformClick()
+			Assert.Same(previous, form.Picture1.Image)
+			Assert.NotEqual(0, form.EzScan1.LastError)
 		End Using
 	End Sub
 End Class
