@@ -15,6 +15,19 @@ namespace AxEZSCANLib.Tests
         }
 
         [Fact]
+        public void ClosedDSReachesAHandler()
+        {
+            using (AxEzScan scan = new AxEzScan())
+            {
+                ((System.ComponentModel.ISupportInitialize)scan).EndInit();
+                bool closed = false;
+                scan.ClosedDS += (sender, e) => closed = true;
+                scan.CloseDS();
+                Assert.True(closed);
+            }
+        }
+
+        [Fact]
         public void BandDataHandsBackTheStringsAHandlerChanged()
         {
             using (AxEzScan scan = new AxEzScan())
