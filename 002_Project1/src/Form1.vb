@@ -27,12 +27,17 @@ Friend Class Form1
 		'位置やサイズを指定する場合
 		If chkUIDisable.CheckState Then
 			EzScan1.ShowUI = False
-			' CDbl throws on text that is not a number, such as an empty box, so StartScan is then
-			' never reached.
-			EzScan1.XOffset = CDbl(txX.Text)
-			EzScan1.YOffset = CDbl(txY.Text)
-			EzScan1.InchWidth = CDbl(txW.Text)
-			EzScan1.InchHeight = CDbl(txH.Text)
+			' CDbl throws on text that is not a number, such as an empty box: that is reported and
+			' StartScan is then never reached.
+			Try
+				EzScan1.XOffset = CDbl(txX.Text)
+				EzScan1.YOffset = CDbl(txY.Text)
+				EzScan1.InchWidth = CDbl(txW.Text)
+				EzScan1.InchHeight = CDbl(txH.Text)
+			Catch ex As InvalidCastException
+				MsgBox(ex.Message)
+				Exit Sub
+			End Try
 		Else
 			EzScan1.ShowUI = True
 		End If

@@ -51,10 +51,12 @@ Public Class Form1Tests
 			' The page is read back at the resolution the image library gives it.
 			Dim dpi As Single = form.Picture1.Image.HorizontalResolution
 			Assert.Equal(New System.Drawing.Size(CInt(2 * dpi), CInt(3 * dpi)), form.Picture1.Image.Size)
-			' An empty box throws before StartScan, so no new picture comes.
+			' An empty box is reported before StartScan, so no new picture comes.
 			Dim previous As System.Drawing.Image = form.Picture1.Image
 			form.txX.Text = ""
-			Assert.Throws(Of InvalidCastException)(Sub() form.Command1.PerformClick())
+			Dim reported As Boolean = False
+			ClickWithDialog(form.Command1, Sub(dialog) reported = True)
+			Assert.True(reported)
 			Assert.Same(previous, form.Picture1.Image)
 			' An area beyond the page ends the scan with an error and leaves the previous picture.
 			form.txX.Text = "1" : form.txW.Text = "50"
