@@ -412,9 +412,25 @@ namespace EZSCANLib {
         }
         
         /// <summary>
-        /// After this call the finalizer will not run for this instance.
+        /// Unadvises every sink helper still connected and releases the connection point; a
+        /// connection point that fails here does not fail Dispose. After this call the finalizer
+        /// will not run for this instance.
         /// </summary>
         public void Dispose() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_ConnectionPoint != null)) {
+                    foreach (EZSCANLib._DEzScanEvents_SinkHelper tempSinkHelper in this.m_aEventSinkHelpers) {
+                        this.m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception) {
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
             System.GC.SuppressFinalize(this);
         }
     }

@@ -39,5 +39,19 @@ namespace AxEZSCANLib.Tests
                 Assert.Equal("data", data);
             }
         }
+
+        [Fact]
+        public void DisposingTheEventProviderDisconnectsItsHandlers()
+        {
+            ScannerStandIn.Scanner scanner = new ScannerStandIn.Scanner();
+            System.Type type = typeof(EZSCANLib._DEzScanEvents_Event).Assembly.GetType("EZSCANLib._DEzScanEvents_EventProvider");
+            object provider = System.Activator.CreateInstance(type, scanner);
+            int ended = 0;
+            ((EZSCANLib._DEzScanEvents_Event)provider).EndScan += (result, page) => ended++;
+            scanner.StartScan(0);
+            ((System.IDisposable)provider).Dispose();
+            scanner.StartScan(0);
+            Assert.Equal(1, ended);
+        }
     }
 }
