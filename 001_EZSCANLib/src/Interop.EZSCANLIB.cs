@@ -29,12 +29,12 @@ namespace EZSCANLib {
         public int m_dwCookie;
         /// @endcond 
         
-        public void EndScan(int a, int b) {
+        public void EndScan(int result, int page) {
             // Events for which this helper holds no delegate arrive here too, because the control
             // calls every method on every advised sink; the null check turns those calls into
             // no-ops.
             if ((this.m_EndScanDelegate != null)) {
-                this.m_EndScanDelegate(a, b);
+                this.m_EndScanDelegate(result, page);
             }
             return;
         }
@@ -50,20 +50,20 @@ namespace EZSCANLib {
         /// The hBitmap argument is an OLE handle passed through as a plain int, so whatever owns
         /// that handle is not decided by this method.
         /// </summary>
-        public void BandBmp(int a, int b, int c, int d, int e) {
+        public void BandBmp(int offset_y, int total_y, int width, int height, int hBitmap) {
             if ((this.m_BandBmpDelegate != null)) {
-                this.m_BandBmpDelegate(a, b, c, d, e);
+                this.m_BandBmpDelegate(offset_y, total_y, width, height, hBitmap);
             }
             return;
         }
         
         /// <summary>
-        /// e and f are passed by reference, so any value the handler writes back reaches the
-        /// control's side of the call.
+        /// pDatInfo and pDat are passed by reference, so any value the handler writes back reaches
+        /// the control's side of the call.
         /// </summary>
-        public void BandData(int a, int b, int c, int d, ref string e, ref string f) {
+        public void BandData(int offset_y, int total_y, int width, int height, ref string pDatInfo, ref string pDat) {
             if ((this.m_BandDataDelegate != null)) {
-                this.m_BandDataDelegate(a, b, c, d, ref e, ref f);
+                this.m_BandDataDelegate(offset_y, total_y, width, height, ref pDatInfo, ref pDat);
             }
             return;
         }
