@@ -156,7 +156,7 @@ namespace EZSCANLib {
             // The byte array above is the id asked of the container; the returned connection point
             // is the one every sink helper is advised on.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            this.m_ConnectionPoint = tempConnectionPoint;
             // A fresh, empty list is made on every Init, so helpers from before a full release are
             // never carried over.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -177,12 +177,12 @@ namespace EZSCANLib {
                 // Each handler gets its own sink helper and its own Advise cookie; the control
                 // calls every advised sink, and each helper forwards only the one delegate it
                 // holds.
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 // The cookie is stored on the helper because Unadvise in the matching remove_*
                 // call needs exactly this value to cut this one connection.
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_EndScanDelegate = h;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally {
                 // Exit runs in finally, so a failing Init or Advise still releases the lock; when
@@ -240,10 +240,10 @@ namespace EZSCANLib {
                 }
                 EZSCANLib._DEzScanEvents_SinkHelper tempSinkHelper = new EZSCANLib._DEzScanEvents_SinkHelper();
                 int tempCookie = 0;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_ClosedDSDelegate = h;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally {
                 System.Threading.Monitor.Exit(this);
@@ -291,10 +291,10 @@ namespace EZSCANLib {
                 }
                 EZSCANLib._DEzScanEvents_SinkHelper tempSinkHelper = new EZSCANLib._DEzScanEvents_SinkHelper();
                 int tempCookie = 0;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_BandBmpDelegate = h;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally {
                 System.Threading.Monitor.Exit(this);
@@ -342,10 +342,10 @@ namespace EZSCANLib {
                 }
                 EZSCANLib._DEzScanEvents_SinkHelper tempSinkHelper = new EZSCANLib._DEzScanEvents_SinkHelper();
                 int tempCookie = 0;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_BandDataDelegate = h;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally {
                 System.Threading.Monitor.Exit(this);
