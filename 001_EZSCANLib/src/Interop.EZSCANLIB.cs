@@ -135,26 +135,9 @@ namespace EZSCANLib {
         /// </summary>
         private void Init() {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = null;
-            System.Guid tempGUID;
-            tempGUID = new System.Guid(new byte[] {
-                    66, 
-                    144, 
-                    160, 
-                    152, 
-                    173, 
-                    158, 
-                    209, 
-                    17, 
-                    143, 
-                    49, 
-                    0, 
-                    96, 
-                    151, 
-                    115, 
-                    214, 
-                    185});
-            // The byte array above is the id asked of the container; the returned connection point
-            // is the one every sink helper is advised on.
+            System.Guid tempGUID = typeof(_DEzScanEvents).GUID;
+            // The event interface's id is asked of the container; the returned connection point is
+            // the one every sink helper is advised on.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGUID, out tempConnectionPoint);
             this.m_ConnectionPoint = tempConnectionPoint;
             // A fresh, empty list is made on every Init, so helpers from before a full release are
