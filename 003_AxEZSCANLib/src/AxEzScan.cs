@@ -919,8 +919,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("StartScan", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.StartScan(mode);
-            return num;
+            return this.ocx.StartScan(mode);
         }
 
         /// <summary>
@@ -933,8 +932,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("Init", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.Init();
-            return num;
+            return this.ocx.Init();
         }
 
         public virtual void ScannerInfoDlg()
@@ -952,8 +950,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("CloseDS", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.CloseDS();
-            return num;
+            return this.ocx.CloseDS();
         }
 
         /// <summary>
@@ -966,8 +963,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetScannerList", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string list = this.ocx.GetScannerList(no);
-            return list;
+            return this.ocx.GetScannerList(no);
         }
 
         public virtual void CancelScan()
@@ -985,8 +981,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SelectScannerNo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.SelectScannerNo(scanner_no);
-            return num;
+            return this.ocx.SelectScannerNo(scanner_no);
         }
 
         public virtual int SelectScannerName(string szScannerName)
@@ -995,8 +990,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SelectScannerName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.SelectScannerName(szScannerName);
-            return num;
+            return this.ocx.SelectScannerName(szScannerName);
         }
 
         public virtual int SelectScanner()
@@ -1005,8 +999,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SelectScanner", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.SelectScanner();
-            return num;
+            return this.ocx.SelectScanner();
         }
 
         /// <summary>
@@ -1019,8 +1012,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetCap", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.GetCap(operation, id, ref outbuf);
-            return flag;
+            return this.ocx.GetCap(operation, id, ref outbuf);
         }
 
         /// <summary>
@@ -1032,8 +1024,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetCap", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.SetCap(operation, id, input);
-            return flag;
+            return this.ocx.SetCap(operation, id, input);
         }
 
         public virtual bool HistgramDlg()
@@ -1042,8 +1033,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("HistgramDlg", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool flag = this.ocx.HistgramDlg();
-            return flag;
+            return this.ocx.HistgramDlg();
         }
 
         public virtual string GetVersion()
@@ -1052,8 +1042,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetVersion", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string version = this.ocx.GetVersion();
-            return version;
+            return this.ocx.GetVersion();
         }
 
         public virtual string GetCurrentScanner()
@@ -1062,8 +1051,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetCurrentScanner", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string currentScanner = this.ocx.GetCurrentScanner();
-            return currentScanner;
+            return this.ocx.GetCurrentScanner();
         }
 
         public virtual int CheckEnv(int mode)
@@ -1072,8 +1060,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("CheckEnv", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.CheckEnv(mode);
-            return num;
+            return this.ocx.CheckEnv(mode);
         }
 
         public virtual int SelectScannerEx()
@@ -1082,8 +1069,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SelectScannerEx", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.SelectScannerEx();
-            return num;
+            return this.ocx.SelectScannerEx();
         }
 
         /// <summary>
@@ -1095,8 +1081,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("ImageEffect", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.ImageEffect(iCmd, dVal1, dVal2, dVal3);
-            return num;
+            return this.ocx.ImageEffect(iCmd, dVal1, dVal2, dVal3);
         }
 
         /// <summary>
@@ -1109,8 +1094,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("LoadImageFile", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.LoadImageFile(szFileName);
-            return num;
+            return this.ocx.LoadImageFile(szFileName);
         }
 
         public virtual int SaveImageFile(string szFileName)
@@ -1119,8 +1103,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("SaveImageFile", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int num = this.ocx.SaveImageFile(szFileName);
-            return num;
+            return this.ocx.SaveImageFile(szFileName);
         }
 
         /// <summary>
@@ -1133,8 +1116,7 @@ namespace AxEZSCANLib
             {
                 throw new AxHost.InvalidActiveXStateException("STI", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string str = this.ocx.STI(command, arg1, arg2);
-            return str;
+            return this.ocx.STI(command, arg1, arg2);
         }
 
         public virtual void AboutBox()
