@@ -36,14 +36,12 @@ namespace EZSCANLib {
             if ((this.m_EndScanDelegate != null)) {
                 this.m_EndScanDelegate(result, page);
             }
-            return;
         }
         
         public void ClosedDS() {
             if ((this.m_ClosedDSDelegate != null)) {
                 this.m_ClosedDSDelegate();
             }
-            return;
         }
         
         /// <summary>
@@ -54,7 +52,6 @@ namespace EZSCANLib {
             if ((this.m_BandBmpDelegate != null)) {
                 this.m_BandBmpDelegate(offset_y, total_y, width, height, hBitmap);
             }
-            return;
         }
         
         /// <summary>
@@ -65,7 +62,6 @@ namespace EZSCANLib {
             if ((this.m_BandDataDelegate != null)) {
                 this.m_BandDataDelegate(offset_y, total_y, width, height, ref pDatInfo, ref pDat);
             }
-            return;
         }
         
         /// <summary>

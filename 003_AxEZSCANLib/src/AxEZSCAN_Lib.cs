@@ -83,7 +83,6 @@ namespace AxEZSCANLib
 			_DEzScanEvents_EndScanEvent e = new _DEzScanEvents_EndScanEvent(result, page);
 			// Events are raised with the parent control as sender, not this multicaster.
 			parent.RaiseOnEndScan(parent, e);
-			return;
 		}
 
 		public virtual void ClosedDS()
@@ -91,7 +90,6 @@ namespace AxEZSCANLib
 			// ClosedDS carries no details, so handlers get an empty EventArgs.
 			EventArgs e = new EventArgs();
 			parent.RaiseOnClosedDS(parent, e);
-			return;
 		}
 
 		public virtual void BandBmp(int offset_y,int total_y,int width,int height,int hBitmap)
