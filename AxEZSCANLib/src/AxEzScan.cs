@@ -334,7 +334,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x10), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(16), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual string AppName
         {
             get
@@ -355,7 +355,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(0x11)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(17)]
         public virtual int XDPI
         {
             get
@@ -376,7 +376,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x12), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(18), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int YDPI
         {
             get
@@ -401,7 +401,7 @@ namespace AxEZSCANLib
         /// The offsets and sizes are doubles and are passed through unchanged. Any range checking
         /// is left to the component.
         /// </summary>
-        [DispId(0x13), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(19), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual double XOffset
         {
             get
@@ -443,7 +443,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x15), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(21), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual double InchWidth
         {
             get
@@ -464,7 +464,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x16), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(22), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual double InchHeight
         {
             get
@@ -489,7 +489,7 @@ namespace AxEZSCANLib
         /// The value comes from the component and the setter can overwrite it. Nothing in this
         /// wrapper clears it between calls.
         /// </summary>
-        [DispId(0x17), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(23), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int LastError
         {
             get
@@ -510,7 +510,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x18), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(24), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual bool DisableErrMsg
         {
             get
@@ -531,7 +531,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(0x19)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(25)]
         public virtual int Depth
         {
             get
@@ -573,7 +573,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(0x1a)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(26)]
         public virtual int Contrast
         {
             get
@@ -594,7 +594,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x1b), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(27), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int Brightness
         {
             get
@@ -615,7 +615,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x1c), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(28), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int Threshold
         {
             get
@@ -636,7 +636,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x1d), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(29), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int MsgPomp
         {
             get
@@ -678,7 +678,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x1f), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(31), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int BandMode
         {
             get
@@ -699,7 +699,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x20), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(32), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual short Pending
         {
             get
@@ -720,7 +720,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(0x21)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(33)]
         public virtual int DisableDSError
         {
             get
@@ -741,7 +741,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x22), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(34), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual string DSErrorMsg
         {
             get
@@ -762,7 +762,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x23), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(35), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual string LogDir
         {
             get
@@ -804,7 +804,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DispId(0x24), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(36), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int ScanStatus
         {
             get
@@ -825,7 +825,7 @@ namespace AxEZSCANLib
             }
         }
 
-        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(0x25)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(37)]
         public virtual string ImageFileDir
         {
             get
